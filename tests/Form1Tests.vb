@@ -55,10 +55,8 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub StartShowsDefaultsAndMovesPanels()
-        Dim f As Form1 = Nothing
-        Dim top As Integer
+        Dim top As Integer = 152
         RunMain(Sub(main)
-                    f = main
                     top = main.Panel7.Top
                     Assert.Equal("22", main.cmbBoxAWG.Text)
                     Assert.Equal("0.33", main.cmbBoxSqmm.Text)
@@ -68,7 +66,6 @@ Public Class Form1Tests
                     Assert.False({main.Panel1, main.Panel2, main.Panel3, main.Panel4, main.Panel5, main.Panel6}.Any(Function(p) p.Visible))
                     Assert.True({main.Panel7, main.Panel8, main.Panel9, main.Panel10}.All(Function(p) p.Visible))
                 End Sub)
-        Assert.NotNull(f)
         Assert.NotEqual(152, top)
     End Sub
 
